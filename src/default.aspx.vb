@@ -29,7 +29,7 @@ Partial Class admin_passwordresetportal_addomains_default
 
     End Function
 
-    Public Sub New()
+    Protected Sub Page_Init(sender As Object, e As EventArgs) Handles Me.Init
         AddHandler RadGrid1.ItemDataBound, AddressOf RadGrid1_ItemDataBound
     End Sub
 
@@ -136,6 +136,20 @@ Partial Class admin_passwordresetportal_addomains_default
     Protected Sub RadGrid1_NeedDataSource(ByVal source As Object, ByVal e As Telerik.Web.UI.GridNeedDataSourceEventArgs) Handles RadGrid1.NeedDataSource
 
         RadGrid1.DataSource = PasswordResetPortal.ActiveDirectory.QueryADDomains("")
+
+    End Sub
+
+    Protected Sub RadGrid1_ItemDataBound(sender As Object, e As GridItemEventArgs)
+
+        ' Each row's menu items carry "<ADDomainID>¿<ADDomainNetBIOS>", the fields RadMenu1_ItemClick
+        ' and the client confirmation split on ChrW(191).
+        If TypeOf e.Item Is GridDataItem Then
+            Dim item As GridDataItem = e.Item
+            Dim menu As RadMenu = item.FindControl("RadMenu1")
+            For Each menuItem As RadMenuItem In menu.GetAllItems()
+                menuItem.Value = item.GetDataKeyValue("ADDomainID") & ChrW(191) & item.GetDataKeyValue("ADDomainNetBIOS")
+            Next
+        End If
 
     End Sub
 
