@@ -22,8 +22,13 @@ Public Class Browser
     ''' <summary>Posts the page back; each of fields is "name=value" and replaces what the page holds.</summary>
     Public Function PostBack(target As String, argument As String, ParamArray fields() As String) As HttpResponseMessage
         Dim form As New Dictionary(Of String, String)
-        For Each field As Match In Regex.Matches(Html, "<input type=""hidden"" name=""([^""]+)"" id=""[^""]*"" value=""([^""]*)""|<select[^>]* name=""([^""]+)""[\s\S]*?<option value=""([^""]*)"" selected")
-            form(field.Groups(1).Value & field.Groups(3).Value) = WebUtility.HtmlDecode(field.Groups(2).Value & field.Groups(4).Value)
+        For Each field As Match In Regex.Matches(Html, "<input type=""hidden"" name=""([^""]+)"" id=""[^""]*"" value=""([^""]*)""")
+            form(field.Groups(1).Value) = WebUtility.HtmlDecode(field.Groups(2).Value)
+        Next
+        ' An enabled select posts its selected option, or its first when none is selected.
+        For Each field As Match In Regex.Matches(Html, "<select (?!disabled)[^>]*name=""([^""]+)""[^>]*>([\s\S]*?)</select>")
+            Dim options As Match() = Regex.Matches(field.Groups(2).Value, "<option value=""([^""]*)""( selected)?").Cast(Of Match).ToArray()
+            form(field.Groups(1).Value) = WebUtility.HtmlDecode(If(options.FirstOrDefault(Function(o) o.Groups(2).Success), options(0)).Groups(1).Value)
         Next
         form("__EVENTTARGET") = target
         form("__EVENTARGUMENT") = argument
