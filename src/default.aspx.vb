@@ -35,19 +35,19 @@ Partial Class admin_passwordresetportal_addomains_default
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
+        Common.QuerySessionStatus(Page.Request.Url.AbsolutePath)
+
+        If SecurityAdmin.QueryIfSecurityAdminRole("PR Active Directory Domains") = False Then
+            ' Passing True ends the response, so nothing after this runs for non-admins.
+            Response.Redirect("/error/nonsecurityadmin.aspx", True)
+        End If
+
         ' Setup runs only on the first request. Postbacks keep these settings through view state.
         If Not Page.IsPostBack Then
-
-            Common.QuerySessionStatus(Page.Request.Url.AbsolutePath)
 
             litHead.Text = Environment.NewLine & Common.ReturnCSSStyling()
 
             GridSetting.LoadGridSettings("PR_ADDomains", Session("ScreenResolution"), RadGrid1)
-
-            If SecurityAdmin.QueryIfSecurityAdminRole("PR Active Directory Domains") = False Then
-                ' Passing True ends the response, so nothing after this runs for non-admins.
-                Response.Redirect("/error/nonsecurityadmin.aspx", True)
-            End If
 
             If Session("PassiveNode") = True Then
 

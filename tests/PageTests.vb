@@ -32,7 +32,9 @@ Public Class PageTests
 
     <Fact>
     Public Sub UserWithoutTheRoleIsRefused()
-        admin.AddDomain("CORP", "corp.example.com")
+        Dim corp As Long = admin.AddDomain("CORP", "corp.example.com")
+        Dim openedBefore As New Browser(admin)
+        openedBefore.Open()
         admin.Sql("DELETE FROM SecurityAdminRoles")
 
         Dim response As HttpResponseMessage = New Browser(admin).Open()
@@ -40,6 +42,12 @@ Public Class PageTests
         Assert.Equal(HttpStatusCode.Found, response.StatusCode)
         Assert.Equal("/error/nonsecurityadmin.aspx", response.Headers.Location.OriginalString)
         Assert.DoesNotContain("CORP", response.Content.ReadAsStringAsync().Result)
+
+        ' A postback from the page opened while the user held the role is refused as well.
+        response = openedBefore.Click(corp & ChrW(191) & "CORP&#39; })) ", "")
+        Assert.Equal(HttpStatusCode.Found, response.StatusCode)
+        Assert.Equal("/error/nonsecurityadmin.aspx", response.Headers.Location.OriginalString)
+        Assert.Equal(1L, admin.Sql("SELECT COUNT(*) FROM ADDomains").Rows(0)(0))
     End Sub
 
     <Fact>
