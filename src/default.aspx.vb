@@ -114,7 +114,7 @@ Partial Class admin_passwordresetportal_addomains_default
 
     Protected Sub RadMenu1_ItemClick(sender As Object, e As RadMenuEventArgs)
 
-        Dim selectedValue As String = e.Item.Value.ToString
+        Dim selectedValue As String = e.Item.Value
         ' The menu value holds fields split by ChrW(191). The first field is the domain ID passed
         ' to the delete.
         Dim objArray() As String = selectedValue.Split(ChrW(191))
